@@ -1,0 +1,107 @@
+Imports System.IO
+
+Module CSV_MODULE
+
+    'Finds the first unoccupied column in the CSV spreadsheet file:
+    Public Function finds_column_available_for_importcsv(ByVal path_csvfile As String) As Integer
+        Dim array_linha() As String
+
+        array_linha = File.ReadAllLines(path_csvfile)
+
+        ' Returns the index of the last line, one less than the line count, so an empty file gives
+        ' -1.
+        Return UBound(array_linha)
+
+    End Function
+
+    'Returns a columns of CSV file converted to float
+    Public Function importcsv(ByVal path_csvfile As String, ByVal column_csvfile As Integer, ByVal numbers_of_lines As Integer, Optional ByVal first_line_as_number As Integer = 0) As Double()
+        Dim line() As String
+        Dim line_colected As String
+        Dim counter As Integer = 0
+        Dim column_Retrieved() As Double
+        Dim count_column As Integer
+        ' When the file is missing, Exit Function returns Nothing instead of an array.
+        If File.Exists(path_csvfile) = False Then
+            MessageBox.Show("Error. File not found. Fail at command 'ImportCSV'!", "Import CSV File Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Function
+        End If
+        line = File.ReadAllLines(path_csvfile)
+        ReDim column_Retrieved(0 To numbers_of_lines - 1)
+
+        ' Rows before first_line_as_number are skipped, but values still fill the array from index
+        ' 0.
+        For count_column = first_line_as_number To numbers_of_lines - 1
+
+            line_colected = Polarity(line(count_column), Form4.SplitchartCSV(column_csvfile), Form4.Delimiter, Form4.formatP)
+            counter = counter + 1
+            ' An empty field ends the import at this row.
+            If line_colected = "" Then
+                numbers_of_lines = count_column
+                Exit For
+            End If
+            Try
+                column_Retrieved(counter - 1) = CDbl(line_colected)
+            Catch oerror As OverflowException
+                column_Retrieved(counter - 1) = 0
+            Catch e As Exception
+                Exit For
+            End Try
+            ' A value of 0 stops reading, as does reaching numbers_of_lines values.
+            If column_Retrieved(counter - 1) = 0 Or counter >= numbers_of_lines Then
+                Exit For
+            End If
+
+        Next
+        ' Keeps indices 0 to count_column - 1; a loop left at count_column = 5 keeps 5 values.
+        ReDim Preserve column_Retrieved(0 To count_column - 1)
+
+        Return column_Retrieved
+
+
+    End Function
+    'importa coluna do csv com cromoto´s extraidos do algoritmo.
+    Public Function import_collumn_csv_with_chromotape(ByVal path_csvfile As String, ByVal column_csvfile As Integer, ByVal numbers_of_lines As Integer, ByVal chormotape As Integer) As Double()
+        Dim line() As String
+        Dim line_colected As String
+        Dim counter As Integer = -1
+        Dim column_Retrieved() As Double
+        Dim count_column As Integer
+        If File.Exists(path_csvfile) = False Then
+            MessageBox.Show("Error. File not found. Fail at command 'ImportCSV'!", "Import CSV File Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Function
+        End If
+        line = File.ReadAllLines(path_csvfile)
+        ReDim column_Retrieved(0 To numbers_of_lines - 1)
+        For count_column = 0 To numbers_of_lines - 1
+            If Int(count_column / Form1.offSet) = count_column / Form1.offSet Then
+
+                line_colected = Polarity(line(count_column), Form4.SplitchartCSV(column_csvfile) + count_column * chormotape, Form4.Delimiter, Form4.formatP)
+                counter = counter + 1
+                If line_colected = "" Then
+                    numbers_of_lines = count_column
+                    Exit For
+                End If
+                Try
+                    column_Retrieved(counter - 1) = CDbl(line_colected)
+                Catch oerror As OverflowException
+                    column_Retrieved(counter - 1) = 0
+                Catch e As Exception
+                    Exit For
+                End Try
+                If column_Retrieved(counter - 1) = 0 Or counter >= numbers_of_lines Then
+                    Exit For
+                End If
+            Else
+                counter += 1
+                ReDim Preserve column_Retrieved(0 To counter - 1)
+                column_Retrieved(counter - 1) = 0
+            End If
+
+        Next
+
+        Return column_Retrieved
+
+
+    End Function
+End Module
