@@ -8,9 +8,8 @@ Module CSV_MODULE
 
         array_linha = File.ReadAllLines(path_csvfile)
 
-        ' Returns the index of the last line, one less than the line count, so an empty file gives
-        ' -1.
-        Return UBound(array_linha)
+        ' Returns the line count, the index of the first free line; an empty file gives 0.
+        Return array_linha.Length
 
     End Function
 
@@ -47,8 +46,8 @@ Module CSV_MODULE
             Catch e As Exception
                 Exit For
             End Try
-            ' A value of 0 stops reading, as does reaching numbers_of_lines values.
-            If column_Retrieved(counter - 1) = 0 Or counter >= numbers_of_lines Then
+            ' A value of 0 stops reading; otherwise the loop ends after numbers_of_lines values.
+            If column_Retrieved(counter - 1) = 0 Then
                 Exit For
             End If
 
@@ -103,5 +102,19 @@ Module CSV_MODULE
         Return column_Retrieved
 
 
+    End Function
+
+    'Returns one field of a CSV line, "" when the line has no such field; its sign is inverted when formatP is set
+    Public Function Polarity(ByVal line As String, ByVal field As Integer, ByVal delimiter As String, ByVal formatP As Boolean) As String
+        Dim fields() As String = Split(line, delimiter)
+        If field < 0 Or field > UBound(fields) Then Return ""
+        Polarity = Trim(fields(field))
+        If formatP And Polarity <> "" Then
+            If Polarity.StartsWith("-") Then
+                Polarity = Polarity.Substring(1)
+            Else
+                Polarity = "-" & Polarity
+            End If
+        End If
     End Function
 End Module

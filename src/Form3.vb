@@ -317,7 +317,7 @@ Public Class Form3
 
                 TimeElapsed = 0
                 For Each values In aux_list
-                    aux_regs = Split(values, ":", 8, CompareMethod.Binary)
+                    aux_regs = Split(values, ":", 8, Microsoft.VisualBasic.CompareMethod.Binary)
                     ' Text after the final "*" splits into an empty field, and that ends the loop.
                     If aux_regs(0) = "" Then
                         Exit For
