@@ -41,4 +41,120 @@ Public Class DataBaseTests
                    Assert.Equal({"Golf"}, Forms.Form1.cmb_car.Items.Cast(Of String).ToArray())
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EditCar_EnterSavesTheCell()
+        UI.Run(Sub()
+                   Dim folder = UI.Start("Golf,4.5,1998")
+                   Forms.Form1.EditCarToolStripMenuItem.PerformClick()
+                   UI.Pump(200)
+                   EditCell(0, 2, "5.2", ChrW(Keys.Return))
+                   Assert.Equal({"Golf,5.2,1998,no,no"}, UI.CarsInFile(folder))
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Opens Add-Info on the selected row; the dialog is answered by answer.
+    ''' </summary>
+    Private Shared Sub AddInfo(ByVal answer As Action(Of EletronicFoot.dlg_info))
+        UI.Answer("dlg_info", Sub(f) answer(DirectCast(f, EletronicFoot.dlg_info)))
+        Forms.Form5.info_ToolStripMenuItem.PerformClick()
+    End Sub
+
+    Private Shared Sub RemoveInfo(ByVal deleteFiles As Boolean)
+        UI.Answer("msg_box", Sub(f)
+                                 Dim box = DirectCast(f, EletronicFoot.msg_box)
+                                 box.chk_delete.Checked = deleteFiles
+                                 box.btn_yes.PerformClick()
+                             End Sub)
+        Forms.Form5.RemoveInfoToolStripMenuItem.PerformClick()
+        UI.Pump(100)
+    End Sub
+
+    <Fact>
+    Public Sub CarInfo_AddTypedOrExisting_AddImage_View_Remove()
+        UI.Run(Sub()
+                   Dim folder = UI.Start("Golf,4.5,1998")
+                   Dim note = Path.Combine(folder, "info", "Golf1998.eft")
+                   Dim picture = Path.Combine(folder, "info", "img", "Golf1998", "car.png")
+                   Dim existing = Path.Combine(folder, "other.eft")
+                   File.WriteAllText(existing, "existing note")
+                   File.WriteAllText(Path.Combine(folder, "car.png"), "picture")
+                   Forms.Form1.EditCarToolStripMenuItem.PerformClick()
+                   UI.Pump(200)
+                   Forms.Form5.ListView1.Items(0).Selected = True
+
+                   AddInfo(Sub(d)
+                               d.txt_info.Text = "typed note"
+                               d.btn_OK.PerformClick()
+                           End Sub)
+                   Assert.Equal("typed note", File.ReadAllText(note))
+                   Assert.Equal("Yes", Forms.Form5.ListView1.Items(0).SubItems(8).Text)
+
+                   AddInfo(Sub(d)
+                               UI.AnswerFile(existing)
+                               d.Button1.PerformClick()
+                               UI.AnswerFile(Path.Combine(folder, "car.png"))
+                               d.btn_addimg.PerformClick()
+                               d.btn_OK.PerformClick()
+                           End Sub)
+                   Assert.Equal("existing note", File.ReadAllText(note))
+                   Assert.Equal("picture", File.ReadAllText(picture))
+                   Assert.DoesNotContain(",no", UI.CarsInFile(folder)(0))
+
+                   Dim shown As String = Nothing
+                   UI.Answer("dlg_info", Sub(f)
+                                             Dim d = DirectCast(f, EletronicFoot.dlg_info)
+                                             shown = d.txt_info.Text & "|" & d.btn_image.Visible
+                                             d.btn_Cancel.PerformClick()
+                                         End Sub)
+                   Forms.Form5.ToolStripMenuItem1.PerformClick()
+                   Assert.Equal("existing note|True", shown)
+
+                   ' Removing only the link keeps the files; ticking the box deletes them too.
+                   RemoveInfo(False)
+                   Assert.Equal("no", Forms.Form5.ListView1.Items(0).SubItems(8).Text)
+                   Assert.Contains(",no,", UI.CarsInFile(folder)(0))
+                   Assert.True(File.Exists(note) And File.Exists(picture))
+                   AddInfo(Sub(d)
+                               d.txt_info.Text = "again"
+                               d.btn_OK.PerformClick()
+                           End Sub)
+                   RemoveInfo(True)
+                   Assert.Equal("Golf,4.5,1998,no,no", UI.CarsInFile(folder)(0))
+                   Assert.False(File.Exists(note) Or File.Exists(picture))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RemoveCar_SelectedRowsLeaveFileAndGrid()
+        UI.Run(Sub()
+                   Dim folder = UI.Start("A,1,2001", "B,2,2002", "C,3,2003")
+                   Forms.Form1.RemoveCarToolStripMenuItem.PerformClick()
+                   UI.Pump(200)
+                   Forms.Form5.ListView1.Items(0).Selected = True
+                   Forms.Form5.ListView1.Items(2).Selected = True
+                   Forms.Form5.RemoveItemToolStripMenuItem.PerformClick()
+                   Assert.Equal({"B,2,2002,no,no"}, UI.CarsInFile(folder))
+                   Assert.Equal(1, Forms.Form5.ListView1.Items.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Sort_NumbersAsNumbers_SecondClickReverses()
+        UI.Run(Sub()
+                   UI.Start("A,10,2001", "B,9.5,1999", "C,4.5,2010")
+                   Forms.Form1.EditCarToolStripMenuItem.PerformClick()
+                   UI.Pump(200)
+                   Dim order = Function() String.Join("", Forms.Form5.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+                   UI.Raise(Forms.Form5.ListView1, "OnColumnClick", New ColumnClickEventArgs(2))
+                   Assert.Equal("CBA", order())
+                   UI.Raise(Forms.Form5.ListView1, "OnColumnClick", New ColumnClickEventArgs(2))
+                   Assert.Equal("ABC", order())
+                   Assert.Equal("Km/Fac " & ChrW(171), Forms.Form5.ColumnHeader3.Text)
+                   UI.Raise(Forms.Form5.ListView1, "OnColumnClick", New ColumnClickEventArgs(3))
+                   Assert.Equal("BAC", order())
+                   Assert.Equal("Km/Fac", Forms.Form5.ColumnHeader3.Text)
+               End Sub)
+    End Sub
 End Class

@@ -117,12 +117,14 @@ Friend Module UI
     End Sub
 
     ''' <summary>
-    ''' Starts the main window on a new, empty user folder, which is also the current directory.
+    ''' Starts the main window on a new user folder, which is also the current directory, with a
+    ''' db.xml of the given cars ("model,KmFactor,year") where any are given.
     ''' </summary>
-    Public Function Start() As String
+    Public Function Start(ByVal ParamArray cars() As String) As String
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "eft-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         IO.Directory.SetCurrentDirectory(folder)
+        If cars.Length > 0 Then WriteCars(folder, cars)
         Forms.Form1.RootUserFolder = folder
         Forms.Form1.Show()
         Pump(100)
