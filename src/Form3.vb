@@ -114,6 +114,7 @@ Public Class Form3
             If fileopeneed <> 0 Then
                 If MsgBox("A log file has been started. Do you want to save it now?", MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.No Then
                     FileClose(fileopeneed)
+                    fileopeneed = 0
                     My.Computer.FileSystem.DeleteFile("tmp.log")
                 Else
                     savelog()
@@ -139,6 +140,7 @@ Public Class Form3
         If SaveFileDialog1.FileName <> "" Then
             ' The temp file is closed first so buffered output is written before it is copied.
             FileClose(fileopeneed)
+            fileopeneed = 0
             ' CopyFile does not overwrite, so an existing target is removed first.
             If My.Computer.FileSystem.FileExists(SaveFileDialog1.FileName) Then
                 My.Computer.FileSystem.DeleteFile(SaveFileDialog1.FileName)
