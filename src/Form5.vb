@@ -475,14 +475,16 @@ Public Class Form5
         Select Case e.KeyChar
             Case ChrW(Keys.Return)
                 bCancelEdit = False
-                ' Handled stops the key from reaching the box. Focusing the list moves the focus
-                ' away (hiding the box alone does not everywhere), and TextBox1_LostFocus then
-                ' saves or discards.
+                ' Handled stops the key from reaching the box. Hiding it and focusing the list
+                ' moves the focus away (hiding alone does not under Mono), and TextBox1_LostFocus
+                ' then saves or discards.
                 e.Handled = True
+                TextBox1.Hide()
                 ListView1.Focus()
             Case ChrW(Keys.Escape)
                 bCancelEdit = True
                 e.Handled = True
+                TextBox1.Hide()
                 ListView1.Focus()
         End Select
     End Sub
