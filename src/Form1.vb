@@ -23,7 +23,7 @@ Public Class Form1
 
     Private received As New List(Of Byte)
     Private capturing As Boolean = False
-    Private last_setPoint As Integer = 0
+    Private last_speed As Integer = 0
     Private car_factors As New List(Of String)
 
     ''' <summary>
@@ -135,7 +135,7 @@ Public Class Form1
             If is_open("Form2") Then Form2.write_chr_Txt = System.Text.Encoding.ASCII.GetString(frame, 2, FRAME_LEN - 2).TrimEnd(ChrW(0)) & vbCrLf
             Exit Sub
         End If
-        last_setPoint = frame(19) * 256 + frame(20)
+        last_speed = frame(2) * 256 + frame(3)
         If is_open("Form9") Then Form9.ShowVoltageValues(frame)
         If capturing And is_open("Form3") Then Form3.PlotGraphics(hz_km_actual) = frame
     End Sub
@@ -157,12 +157,12 @@ Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Current set point in km/h, from the last status frame.
+    ''' The set point that SET gives: the current speed in km/h, from the last status frame.
     ''' </summary>
     Public ReadOnly Property setPoint() As String
         Get
             If hz_km_actual = 0 Then Return "0"
-            Return Str(last_setPoint / hz_km_actual / 10)
+            Return Str(last_speed / hz_km_actual / 10)
         End Get
     End Property
 

@@ -132,7 +132,8 @@ Public Class Form3
         SaveFileDialog1.Filter = "ZENLERIX-Eletronic-foot log|*.log"
         SaveFileDialog1.InitialDirectory = My.Computer.FileSystem.CurrentDirectory
 
-        SaveFileDialog1.ShowDialog(Me)
+        ' Form3_Disposed calls this too, when Me can no longer own the dialog.
+        SaveFileDialog1.ShowDialog(If(IsDisposed, Nothing, Me))
 
         SaveFileDialog1.ValidateNames = True
 
@@ -301,7 +302,9 @@ Public Class Form3
                     abc.Points.Clear()
                 Next
 
-                FileOpen(1, .FileName, OpenMode.Input, OpenAccess.Read)
+                ' A log being generated may already hold file number 1.
+                Dim logFile As Integer = FreeFile()
+                FileOpen(logFile, .FileName, OpenMode.Input, OpenAccess.Read)
 
                 aux = ""
                 ' After a load, X is the record index and the axis title shows the time of the
@@ -312,8 +315,8 @@ Public Class Form3
                 Dim conv0 As UInt16 = 0
                 Dim corrige As Int16 = 0
                 Dim ms_FULL_pwm As Double = 0
-                aux = InputString(1, FileLen(.FileName))
-                FileClose(1)
+                aux = InputString(logFile, FileLen(.FileName))
+                FileClose(logFile)
                 aux_list = Split(aux, "*")
 
 

@@ -51,8 +51,9 @@ Public Class Form9
         throttle_2 = 0.0048828125 * (values(29) * 256 + values(30))
         lblV2.Text = throttle_2.ToString("0.00") + " Volt(s)"
         lblV1.Text = throttle_1.ToString("0.00") + " Volt(s)"
-        ' Setting the slider raises ValueChanged, which copies byte 28 into values(0).
-        If TrackBar1.Value <> values(28) Then TrackBar1.Value = values(28)
+        ' While the user moves the slider, ValueChanged holds it until MouseUp sends it. Setting
+        ' it here copies byte 28 into values(0), which is not a change by the user.
+        If TrackBar1.Value <> values(28) And Not ValueChanged Then TrackBar1.Value = values(28) : ValueChanged = False
         ' Drift is the track reading minus its throttle voltage, both on the same scale.
         track1 = 0.0048828125 * (values(8) * 256 + values(9)) - throttle_1
         track2 = 0.0048828125 * (values(10) * 256 + values(11)) - throttle_2

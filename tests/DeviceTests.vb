@@ -122,6 +122,31 @@ Public Class DeviceTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub CaptureLog_OpenLogGoesOnLogging_CloseAsksWhereToSave()
+        UI.Run(Sub()
+                   Connect()
+                   Dim earlier = IO.Path.GetFullPath("earlier.log")
+                   Dim saved = IO.Path.GetFullPath("closed.log")
+                   IO.File.WriteAllText(earlier, "50:60:-5:12.5:0:0:1:250*")
+                   Forms.Form1.GraphicsToolStripMenuItem.PerformClick()
+                   With Forms.Form3
+                       .chk_genLog.Checked = True
+                       UI.AnswerFile(earlier)
+                       .btn_loadFile.PerformClick()
+                       Assert.Equal(60.0, .Chart1.Series("Speed").Points.Single().YValues(0))
+                       .btn_StartCapture.PerformClick()
+                       Assert.True(UI.WaitFor(Function() .Chart1.Series("Speed").Points.Count > 3))
+                       .btn_StartCapture.PerformClick()
+                       Dim plotted = .Chart1.Series("Speed").Points.Count - 1
+                       UI.AnswerFile(saved)
+                       .btn_Close.PerformClick()
+                       Assert.Equal(plotted, IO.File.ReadAllText(saved).Split({"*"c}, StringSplitOptions.RemoveEmptyEntries).Length)
+                       Assert.False(IO.File.Exists("tmp.log"))
+                   End With
+               End Sub)
+    End Sub
+
     Private Shared Function Volts(ByVal label As Label) As Double
         Return Val(label.Text)
     End Function
@@ -134,16 +159,17 @@ Public Class DeviceTests
                    With Forms.Form9
                        Assert.True(UI.WaitFor(Function() Volts(.lblV1) > 0))
                        Assert.Matches("^Track 1 Drift: \d\.\d\d$", .lbltrack1.Text)
+                       ' A drag held while status frames arrive, then let go.
                        .TrackBar1.Value = 40
+                       UI.Pump(700)
+                       Assert.Equal(40, .TrackBar1.Value)
                        UI.Raise(.TrackBar1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                        Assert.True(UI.WaitFor(Function() Status()(28) = 40))
                        ' Throttle 2 is half of throttle 1 plus the offset, 40 * 5 V / 1024.
                        Assert.InRange(Volts(.lblV2) - Volts(.lblV1) / 2, 0.17, 0.22)
-                       .TrackBar1.Value = 0
-                       Assert.True(UI.WaitFor(Function() .TrackBar1.Value = 40))
-                       .TrackBar1.Value = 0
-                       UI.Raise(.TrackBar1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
-                       Assert.True(UI.WaitFor(Function() Status()(28) = 0))
+                       ' Not held, the slider follows the offset that the device reports.
+                       Forms.Form1.WriteThrottleVoltage = New Byte() {0, 0, 0}
+                       Assert.True(UI.WaitFor(Function() .TrackBar1.Value = 0 And Status()(28) = 0))
                    End With
                End Sub)
     End Sub
@@ -168,12 +194,17 @@ Public Class DeviceTests
                    Forms.Form1.SwitchControlToolStripMenuItem.PerformClick()
                    With Forms.swcontrol
                        .btn_set.PerformClick()
+                       Dim speed = Word(2) / 45
+                       Assert.Equal(Math.Round(speed, 1), Val(.TextBox1.Text))
                        Assert.True(UI.WaitFor(Function() Status()(12) = 1 And Word(19) = Word(2)))
+                       Hold(.btn_up, 300)
+                       Dim raised = Val(.TextBox1.Text)
+                       Assert.True(raised > speed)
+                       Assert.True(UI.WaitFor(Function() Math.Abs(Word(19) - raised * 45) < 5))
 
                        .TextBox1.Text = "70"
                        .btn_apply.PerformClick()
                        Assert.True(UI.WaitFor(Function() Word(19) = 70 * 45))
-                       Assert.Equal(70.0, Val(Forms.Form1.setPoint))
                        .TextBox1.Text = ""
                        .btn_apply.PerformClick()
                        Assert.Equal("10", .TextBox1.Text)
@@ -184,13 +215,9 @@ Public Class DeviceTests
                        Assert.Equal(70 * 45, Word(19))
 
                        .TextBox1.Text = "70"
-                       Hold(.btn_up, 300)
-                       Dim raised = Val(.TextBox1.Text)
-                       Assert.True(raised > 70)
-                       Assert.True(UI.WaitFor(Function() Math.Abs(Word(19) - raised * 45) < 5))
                        Hold(.btn_down, 600)
                        Dim lowered = Val(.TextBox1.Text)
-                       Assert.True(lowered < raised)
+                       Assert.True(lowered < 70)
                        Assert.True(UI.WaitFor(Function() Math.Abs(Word(19) - lowered * 45) < 5))
 
                        UI.Pump(400)
