@@ -52,8 +52,8 @@ Module CSV_MODULE
             End If
 
         Next
-        ' Keeps indices 0 to count_column - 1; a loop left at count_column = 5 keeps 5 values.
-        ReDim Preserve column_Retrieved(0 To count_column - 1)
+        ' Keeps the values of rows first_line_as_number to count_column - 1, stored from index 0.
+        ReDim Preserve column_Retrieved(0 To count_column - first_line_as_number - 1)
 
         Return column_Retrieved
 
@@ -63,7 +63,7 @@ Module CSV_MODULE
     Public Function import_collumn_csv_with_chromotape(ByVal path_csvfile As String, ByVal column_csvfile As Integer, ByVal numbers_of_lines As Integer, ByVal chormotape As Integer) As Double()
         Dim line() As String
         Dim line_colected As String
-        Dim counter As Integer = -1
+        Dim counter As Integer = 0
         Dim column_Retrieved() As Double
         Dim count_column As Integer
         If File.Exists(path_csvfile) = False Then
@@ -93,7 +93,6 @@ Module CSV_MODULE
                 End If
             Else
                 counter += 1
-                ReDim Preserve column_Retrieved(0 To counter - 1)
                 column_Retrieved(counter - 1) = 0
             End If
 

@@ -11,7 +11,7 @@ Public Class Form2
 
     Public WriteOnly Property write_to_txt() As Byte()
         Set(ByVal value() As Byte)
-            Dim Count As Byte = 0
+            Dim Count As Integer = 0
             ' Once the text would reach 32767 characters, the whole log is cleared rather than
             ' trimmed.
             If (txt_comm.TextLength + value.Length >= 32767) Then

@@ -159,7 +159,8 @@ Public Class Form3
     End Sub
 
     Private Sub CreateLogFile()
-        fileopeneed = 0
+        ' A log whose saving was cancelled is still open; it is closed before tmp.log is opened again.
+        If fileopeneed <> 0 Then FileClose(fileopeneed)
 
         fileopeneed = FreeFile()
         ' Output mode truncates any earlier tmp.log in the current directory.
@@ -328,24 +329,29 @@ Public Class Form3
                         Exit For
                     End If
                     ' Fields are converted with the current culture, the same one used when the
-                    ' log was written.
-                    conv_setpoint = aux_regs(0)
-                    conv0 = aux_regs(1)
-                    corrige = aux_regs(2)
-                    ms_FULL_pwm = aux_regs(3)
+                    ' log was written. A record that is not one of a log stops the reading.
+                    Try
+                        conv_setpoint = aux_regs(0)
+                        conv0 = aux_regs(1)
+                        corrige = aux_regs(2)
+                        ms_FULL_pwm = aux_regs(3)
 
-                    If chkNoCtrl.Checked = False Then
-                        Me.speed_Correct(TimeElapsed) = corrige
-                    Else
-                        Me.speed_Correct(TimeElapsed) = -20
-                    End If
+                        If chkNoCtrl.Checked = False Then
+                            Me.speed_Correct(TimeElapsed) = corrige
+                        Else
+                            Me.speed_Correct(TimeElapsed) = -20
+                        End If
 
-                    Me.speed_InKm(TimeElapsed) = conv0
-                    Me.setpoint(TimeElapsed) = conv_setpoint
-                    Me.control(TimeElapsed) = ms_FULL_pwm
+                        Me.speed_InKm(TimeElapsed) = conv0
+                        Me.setpoint(TimeElapsed) = conv_setpoint
+                        Me.control(TimeElapsed) = ms_FULL_pwm
 
 
-                    Refresh_watch(aux_regs(4), aux_regs(5), aux_regs(6), aux_regs(7))
+                        Refresh_watch(aux_regs(4), aux_regs(5), aux_regs(6), aux_regs(7))
+                    Catch ex As Exception
+                        MessageBox.Show("Error. This file is not a valid log!", "Open Log File Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit For
+                    End Try
 
                     TimeElapsed += 1
                 Next

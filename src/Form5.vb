@@ -10,6 +10,10 @@ Public Class Form5
     ''' find the node when the Type column itself is the one being changed.
     ''' </summary>
     Private labelTemp As String = ""
+    ''' <summary>
+    ''' Holds the year of that row as it was before the edit; with the model it names one car.
+    ''' </summary>
+    Private yearTemp As String = ""
     Private Lbl1_Changed As Boolean = False
     Private _AddReg As Boolean = False
     Private _EditReg As Boolean = False
@@ -47,7 +51,8 @@ Public Class Form5
     Private Sub Form5_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
 
         ListView1.Items.Clear()
-        CurrentItem.SubItems.Clear()
+        ' A double click on an empty area of the list leaves CurrentItem Nothing.
+        If Not CurrentItem Is Nothing Then CurrentItem.SubItems.Clear()
         CurrentSB = Nothing
     End Sub
 
@@ -153,12 +158,12 @@ Public Class Form5
     End Function
 
     'Salva as alterações no banco de dados.
-    Private Sub SaveXMLChanges(ByVal BowlerName As String, ByVal ChangeProperty As String, ByVal ChangeValue As Object)
+    Private Sub SaveXMLChanges(ByVal BowlerName As String, ByVal BowlerYear As String, ByVal ChangeProperty As String, ByVal ChangeValue As Object)
 
 
-        ' Updates every Car whose Type equals BowlerName, so duplicate names all change together.
+        ' Updates every Car whose Type and Year equal BowlerName and BowlerYear.
         For Each NODE As XmlNode In xmlDoc.SelectNodes("/CarModel/Car")
-            If NODE.SelectSingleNode("Type").InnerText = BowlerName Then
+            If (NODE.SelectSingleNode("Type").InnerText = BowlerName) And (NODE.SelectSingleNode("Year").InnerText = BowlerYear) Then
                 NODE.SelectSingleNode(ChangeProperty).InnerText = ChangeValue
             End If
         Next
@@ -271,9 +276,11 @@ Public Class Form5
 
                 Try
                     ' An existing picture with the same name is overwritten. A failed copy is
-                    ' ignored, and the folder path below is stored either way.
+                    ' shown, and the folder path below is not stored.
                     My.Computer.FileSystem.CopyFile([file], (Form1.RootUserFolder & "\info\img\" & car.model & car.year & "\" & short_name), True)
-                Catch
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                    Exit Sub
                 End Try
                 ' Image holds the folder, not a file, so all pictures of one car share
                 ' info\img\<model><year>.
@@ -322,8 +329,9 @@ Public Class Form5
 
         For Each NODE As XmlNode In xmlDoc.SelectNodes("/CarModel/Car")
             If (NODE.SelectSingleNode("Type").InnerText = data.model) And (NODE.SelectSingleNode("Year").InnerText = data.year) Then
-                If (msg_box.chk_box_state = CheckState.Checked) And My.Computer.FileSystem.FileExists(NODE.SelectSingleNode("Image").InnerText.ToString) Then
-                    My.Computer.FileSystem.DeleteFile(NODE.SelectSingleNode("Image").InnerText.ToString)
+                ' Image holds the folder of the car's pictures.
+                If (msg_box.chk_box_state = CheckState.Checked) And My.Computer.FileSystem.DirectoryExists(NODE.SelectSingleNode("Image").InnerText.ToString) Then
+                    My.Computer.FileSystem.DeleteDirectory(NODE.SelectSingleNode("Image").InnerText.ToString, FileIO.DeleteDirectoryOption.DeleteAllContents)
 
                 End If
 
@@ -436,8 +444,9 @@ Public Class Form5
             CurrentItem = ListView1.GetItemAt(e.X, e.Y)
             If Not CurrentItem Is Nothing Then
                 CurrentSB = CurrentItem.GetSubItemAt(e.X, e.Y)
-                ' The model is captured before the edit, as the key for SaveXMLChanges.
+                ' The model and year are captured before the edit, as the key for SaveXMLChanges.
                 labelTemp = ListView1.GetItemAt(e.X, e.Y).SubItems(1).Text
+                yearTemp = CurrentItem.SubItems(3).Text
                 iTmSbIdx = CurrentItem.SubItems.IndexOf(CurrentSB)
                 Select Case iTmSbIdx
                     ' Only these columns can be edited; Params (5) and Info (8) cannot.
@@ -529,7 +538,7 @@ Public Class Form5
                         fieldName = "INFO"
                 End Select
 
-                SaveXMLChanges(labelTemp, fieldName, CurrentSB.Text)
+                SaveXMLChanges(labelTemp, yearTemp, fieldName, CurrentSB.Text)
             End If
         Else
             'Indica que a tecla de 'ESC' foi pressionada. O usuário não quer mais alterar o texto que estava no Item.
@@ -645,15 +654,15 @@ Public Class Form5
     Private Sub RemoveItemToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveItemToolStripMenuItem.Click
 
         For Each selectedListViewItem As ListViewItem In ListView1.SelectedItems
-            ' The file is reloaded for each selected row. Only the first Car with that Type is
-            ' removed, so one duplicate survives per selected row.
+            ' The file is reloaded for each selected row. Only the first Car with that Type and
+            ' Year is removed, so one duplicate survives per selected row.
             xmlDoc.Load(Form1.RootUserFolder & "\db.xml")
 
             Dim bowlerNameToRemove As String = selectedListViewItem.SubItems(1).Text
             Dim nodeToRemove As XmlNode = Nothing
             For Each carNode As XmlNode In xmlDoc.SelectNodes("/CarModel/Car")
                 Dim typeNode As XmlNode = carNode.SelectSingleNode("Type")
-                If typeNode IsNot Nothing AndAlso typeNode.InnerText = bowlerNameToRemove Then
+                If typeNode IsNot Nothing AndAlso typeNode.InnerText = bowlerNameToRemove AndAlso carNode.SelectSingleNode("Year").InnerText = selectedListViewItem.SubItems(3).Text Then
                     nodeToRemove = carNode
                     Exit For
                 End If
@@ -687,15 +696,19 @@ Public Class Form5
 
     Private Sub removeNewOnExit()
         ' This runs on every Deactivate, including when msg_box or dlg_info opens. Every car still
-        ' named "New" is removed from the file, and xmlDoc is replaced by a fresh load from disk.
+        ' named "New" is removed from the file, and xmlDoc is replaced by a fresh load from disk;
+        ' when any was removed, the grid is reloaded so that it no longer shows them.
+        Dim removed As Boolean = False
         xmlDoc.Load(Form1.RootUserFolder & "\db.xml")
 
         For Each node As XmlNode In xmlDoc.SelectNodes("/CarModel/Car[Type='New']")
             If Not node Is Nothing Then
                 node.ParentNode.RemoveChild(node)
+                removed = True
             End If
         Next
         xmlDoc.Save(Form1.RootUserFolder & "\db.xml")
+        If removed Then LoadXMLDocument()
     End Sub
 
     Private Sub AddNewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewToolStripMenuItem.Click

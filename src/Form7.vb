@@ -56,7 +56,8 @@ Public Class Form7
             With My.Computer.FileSystem.OpenTextFileReader(path)
                 Dim count As Integer = 0
 
-                Do
+                ' An empty file reads no line, and the reader is closed below.
+                Do Until .EndOfStream
                     line = .ReadLine
                     ' Only lines beginning with "ESN" are listed.
                     If line.StartsWith("ESN") Then
@@ -66,7 +67,7 @@ Public Class Form7
                         ' last one empty.
                         ReDim Preserve temp(count)
                     End If
-                Loop Until .EndOfStream = True
+                Loop
                 .Close()
             End With
             Return temp
@@ -82,8 +83,8 @@ Public Class Form7
             Dim result As Boolean = False
             Do
                 line = .ReadLine
-                ' This is a prefix match, so every line starting with this serial is replaced.
-                If line.StartsWith(data(0)) Then
+                ' The serial must be followed by its "|", so a longer serial that begins with it is kept.
+                If line.StartsWith(data(0) + "|") Then
                     readed.AppendLine(data(0) + "|" + data(1) + "|" + data(2))
                     result = True
                 Else 'no serial value to edit so keep the same data
@@ -107,7 +108,7 @@ Public Class Form7
             Dim counter As Integer = 0 ' serial number repeat count
             Do
                 line = .ReadLine
-                If line.StartsWith(data(0)) Then
+                If line.StartsWith(data(0) + "|") Then
                     counter += 1 ' more serial number repeat count
                     result = True
                     ' The first match is dropped without asking; each later match is kept only if

@@ -79,6 +79,7 @@ Public Class dlg_info
         MyOpenFileDialog.Filter = "*.eft|*.eft"
         MyOpenFileDialog.ShowDialog()
         path_selected = MyOpenFileDialog.FileName
+        MyOpenFileDialog.Dispose()
         ' FileName stays empty when the dialog is cancelled.
         If ((path_selected <> "")) Then
             txt_info.Clear()
@@ -143,6 +144,7 @@ Public Class dlg_info
         MySaveFileDialog.Filter = "*.*|*.*"
         MySaveFileDialog.ShowDialog()
         save_selected = MySaveFileDialog.FileName
+        MySaveFileDialog.Dispose()
         If ((save_selected <> "")) Then
             Form5.save_image = save_selected
         End If

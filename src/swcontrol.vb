@@ -47,9 +47,9 @@ Public Class swcontrol
     End Sub
 
     Private Sub btn_up_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles btn_up.MouseDown
-        If TextBox1.Text = "" Then MessageBox.Show(Me, "First Enter a Value for Actual Set Point" & vbNewLine & " or Choose 'SET' to get the Current.", _
+        If Not IsNumeric(TextBox1.Text) Then MessageBox.Show(Me, "First Enter a Value for Actual Set Point" & vbNewLine & " or Choose 'SET' to get the Current.", _
                                          Application.ProductName & " Bad In.", MessageBoxButtons.OK, MessageBoxIcon.Information) : Exit Sub
-        ' TextBox1 must hold a number here. The km/h value is scaled to the same units as
+        ' TextBox1 holds a number here. The km/h value is scaled to the same units as
         ' change_SP.
         speed = CDec(TextBox1.Text) * (Form1.hz_km_actual * 10)
         button_key_pressed = True
@@ -119,7 +119,7 @@ Public Class swcontrol
     End Sub
 
     Private Sub btn_down_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles btn_down.MouseDown
-        If TextBox1.Text = "" Then MessageBox.Show(Me, "First Enter a Value for Actual Set Point" & vbNewLine & " or Choose 'SET' to get the Current.", _
+        If Not IsNumeric(TextBox1.Text) Then MessageBox.Show(Me, "First Enter a Value for Actual Set Point" & vbNewLine & " or Choose 'SET' to get the Current.", _
                                          Application.ProductName & " Bad In.", MessageBoxButtons.OK, MessageBoxIcon.Information) : Exit Sub
         speed = CDec(TextBox1.Text) * (Form1.hz_km_actual * 10)
         button_key_pressed = True

@@ -34,22 +34,31 @@ Public Class DataBaseTests
 
                    Forms.Form5.AddNewToolStripMenuItem.PerformClick()
                    Assert.Equal(2, Forms.Form5.ListView1.Items.Count)
+                   EditCell(1, 3, "2001", ChrW(Keys.Return))
                    ' Without a window manager nothing is activated, so the focus change is raised here.
                    UI.Raise(Forms.Form5, "OnDeactivate", EventArgs.Empty)
                    UI.Raise(Forms.Form1, "OnActivated", EventArgs.Empty)
                    Assert.Equal({"Golf,4.5,0,no,no"}, UI.CarsInFile(folder))
+                   Assert.Equal(1, Forms.Form5.ListView1.Items.Count)
                    Assert.Equal({"Golf"}, Forms.Form1.cmb_car.Items.Cast(Of String).ToArray())
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub EditCar_EnterSavesTheCell()
+    Public Sub EditCar_EnterSavesTheCellOfThatCarOnly()
         UI.Run(Sub()
-                   Dim folder = UI.Start("Golf,4.5,1998")
+                   Dim folder = UI.Start("Golf,4.5,1998", "Golf,4.5,2004")
                    Forms.Form1.EditCarToolStripMenuItem.PerformClick()
                    UI.Pump(200)
-                   EditCell(0, 2, "5.2", ChrW(Keys.Return))
-                   Assert.Equal({"Golf,5.2,1998,no,no"}, UI.CarsInFile(folder))
+                   EditCell(1, 2, "5.2", ChrW(Keys.Return))
+                   Assert.Equal({"Golf,4.5,1998,no,no", "Golf,5.2,2004,no,no"}, UI.CarsInFile(folder))
+                   EditCell(1, 3, "2005", ChrW(Keys.Return))
+                   Assert.Equal({"Golf,4.5,1998,no,no", "Golf,5.2,2005,no,no"}, UI.CarsInFile(folder))
+
+                   ' A double click below the rows, then another mode closes this window.
+                   UI.Raise(Forms.Form5.ListView1, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, Forms.Form5.ListView1.Height - 5, 0))
+                   Forms.Form1.RemoveCarToolStripMenuItem.PerformClick()
+                   Assert.Equal(2, Forms.Form5.ListView1.Items.Count)
                End Sub)
     End Sub
 
@@ -129,14 +138,14 @@ Public Class DataBaseTests
     <Fact>
     Public Sub RemoveCar_SelectedRowsLeaveFileAndGrid()
         UI.Run(Sub()
-                   Dim folder = UI.Start("A,1,2001", "B,2,2002", "C,3,2003")
+                   Dim folder = UI.Start("A,1,2001", "B,2,2002", "C,3,2003", "A,4,2004")
                    Forms.Form1.RemoveCarToolStripMenuItem.PerformClick()
                    UI.Pump(200)
-                   Forms.Form5.ListView1.Items(0).Selected = True
                    Forms.Form5.ListView1.Items(2).Selected = True
+                   Forms.Form5.ListView1.Items(3).Selected = True
                    Forms.Form5.RemoveItemToolStripMenuItem.PerformClick()
-                   Assert.Equal({"B,2,2002,no,no"}, UI.CarsInFile(folder))
-                   Assert.Equal(1, Forms.Form5.ListView1.Items.Count)
+                   Assert.Equal({"A,1,2001,no,no", "B,2,2002,no,no"}, UI.CarsInFile(folder))
+                   Assert.Equal(2, Forms.Form5.ListView1.Items.Count)
                End Sub)
     End Sub
 

@@ -102,6 +102,11 @@ Public Class DeviceTests
                    Dim saved = IO.Path.GetFullPath("capture.log")
                    Forms.Form1.GraphicsToolStripMenuItem.PerformClick()
                    With Forms.Form3
+                       ' A log whose saving was cancelled gives way to a new one.
+                       .chk_genLog.Checked = True
+                       UI.AnswerMessage("Yes")
+                       UI.Answer("DialogForm", Sub(f) UI.Click(f, "Cancel"))
+                       .chk_genLog.Checked = False
                        .chk_genLog.Checked = True
                        .btn_StartCapture.PerformClick()
                        Assert.True(UI.WaitFor(Function() .Chart1.Series("Speed").Points.Count > 5))
@@ -230,6 +235,11 @@ Public Class DeviceTests
                        Assert.True(UI.WaitFor(Function() Status()(12) = 1))
                        Assert.Equal(kept, Word(19))
                        Assert.Equal(lowered, Val(.TextBox1.Text))
+
+                       .TextBox1.Text = "fast"
+                       Dim said = UI.AnswerMessage("OK")
+                       UI.Raise(.btn_up, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                       Assert.Contains("First Enter a Value", said())
                    End With
                End Sub)
     End Sub

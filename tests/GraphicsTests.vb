@@ -29,6 +29,13 @@ Public Class GraphicsTests
                    Forms.Form3.btn_loadFile.PerformClick()
                    Assert.Equal("-20 -20 -20", Values("Proccess"))
                    Assert.Equal("60 61 62", Values("Speed"))
+
+                   File.WriteAllText(log, "speed;setpoint" & vbLf & "60;50" & vbLf)
+                   Dim said = UI.AnswerMessage("OK")
+                   UI.AnswerFile(log)
+                   Forms.Form3.btn_loadFile.PerformClick()
+                   Assert.Contains("not a valid log", said())
+                   Assert.Equal("", Values("Speed"))
                End Sub)
     End Sub
 

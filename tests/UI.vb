@@ -18,6 +18,10 @@ Friend Module UI
 
     Private ReadOnly work As New BlockingCollection(Of Action)
     Private ui_thread As Thread
+    ''' <summary>
+    ''' Answers still waiting when a test ends; they are stopped so that no later test meets them.
+    ''' </summary>
+    Private ReadOnly waiting As New List(Of System.Windows.Forms.Timer)
 
     Public Sub Run(ByVal test As Action)
         Dim failure As Exception = Nothing
@@ -38,6 +42,8 @@ Friend Module UI
                      Catch ex As Exception
                          failure = ex
                      Finally
+                         waiting.ForEach(Sub(t) t.Dispose())
+                         waiting.Clear()
                          For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                              f.Close()
                          Next
@@ -70,6 +76,7 @@ Friend Module UI
     ''' </summary>
     Public Sub Answer(ByVal typeName As String, ByVal answer As Action(Of Form))
         Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+        waiting.Add(t)
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
                                    If f.GetType().FullName.Contains(typeName) AndAlso f.Visible Then

@@ -79,13 +79,13 @@ Public Class WindowTests
         UI.Run(Sub()
                    Dim folder = UI.Start()
                    Dim log = Path.Combine(folder, "serial_log.txt")
-                   File.WriteAllLines(log, {"ESN0001|2026-01-01|", "recorded by the tool", "ESN0002|2026-01-02|checked`,`twice", "ESN0003|2026-01-03|old"})
+                   File.WriteAllLines(log, {"ESN0001|2026-01-01|", "recorded by the tool", "ESN00031|2026-01-04|longer", "ESN0002|2026-01-02|checked`,`twice", "ESN0003|2026-01-03|old"})
                    Forms.Form1.SerialLogToolStripMenuItem.PerformClick()
                    With Forms.Form7
                        Dim rows = Function() String.Join("/", .sn_dgrid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value & "|" & r.Cells(2).Value))
-                       Assert.Equal("ESN0001|OK/ESN0002|checked" & vbCrLf & "twice/ESN0003|old", rows())
+                       Assert.Equal("ESN0001|OK/ESN00031|longer/ESN0002|checked" & vbCrLf & "twice/ESN0003|old", rows())
 
-                       .sn_dgrid.CurrentCell = .sn_dgrid(2, 2)
+                       .sn_dgrid.CurrentCell = .sn_dgrid(2, 3)
                        UI.Answer("Form8", Sub(f)
                                               Assert.Equal("old", Forms.Form8.txt_edit.Text)
                                               Forms.Form8.txt_edit.Text = "new" & vbCrLf & "text"
@@ -93,17 +93,21 @@ Public Class WindowTests
                                           End Sub)
                        .EditToolStripMenuItem.PerformClick()
                        Assert.Contains("ESN0003|2026-01-03|new`,`text", File.ReadAllLines(log))
+                       Assert.Contains("ESN00031|2026-01-04|longer", File.ReadAllLines(log))
 
                        Dim before = File.ReadAllText(log)
-                       .sn_dgrid.CurrentCell = .sn_dgrid(2, 1)
+                       .sn_dgrid.CurrentCell = .sn_dgrid(2, 2)
                        UI.Answer("Form8", Sub(f) Forms.Form8.btn_Cancel.PerformClick())
                        .EditToolStripMenuItem.PerformClick()
                        Assert.Equal(before, File.ReadAllText(log))
 
-                       .sn_dgrid.CurrentCell = .sn_dgrid(2, 0)
+                       ' Another serial that begins with this one is neither asked about nor removed.
+                       Dim asked = UI.AnswerMessage("Cancel")
+                       .sn_dgrid.CurrentCell = .sn_dgrid(2, 3)
                        .DeleteToolStripMenuItem.PerformClick()
-                       Assert.Equal({"recorded by the tool", "ESN0002|2026-01-02|checked`,`twice", "ESN0003|2026-01-03|new`,`text"}, File.ReadAllLines(log))
-                       Assert.Equal("ESN0002", .sn_dgrid(0, 0).Value)
+                       Assert.Null(asked())
+                       Assert.Equal({"ESN0001|2026-01-01|", "recorded by the tool", "ESN00031|2026-01-04|longer", "ESN0002|2026-01-02|checked`,`twice"}, File.ReadAllLines(log))
+                       Assert.Equal("ESN0001|OK/ESN00031|longer/ESN0002|checked" & vbCrLf & "twice", rows())
                    End With
                End Sub)
     End Sub
