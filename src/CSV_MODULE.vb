@@ -2,8 +2,8 @@ Imports System.IO
 
 Module CSV_MODULE
 
-    'Finds the first unoccupied column in the CSV spreadsheet file:
-    Public Function finds_column_available_for_importcsv(ByVal path_csvfile As String) As Integer
+    'Finds the first unoccupied line in the CSV spreadsheet file:
+    Public Function finds_line_available_for_importcsv(ByVal path_csvfile As String) As Integer
         Dim array_linha() As String
 
         array_linha = File.ReadAllLines(path_csvfile)
@@ -19,7 +19,7 @@ Module CSV_MODULE
         Dim line_colected As String
         Dim counter As Integer = 0
         Dim column_Retrieved() As Double
-        Dim count_column As Integer
+        Dim count_line As Integer
         ' When the file is missing, Exit Function returns Nothing instead of an array.
         If File.Exists(path_csvfile) = False Then
             MessageBox.Show("Error. File not found. Fail at command 'ImportCSV'!", "Import CSV File Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -30,13 +30,13 @@ Module CSV_MODULE
 
         ' Rows before first_line_as_number are skipped, but values still fill the array from index
         ' 0.
-        For count_column = first_line_as_number To numbers_of_lines - 1
+        For count_line = first_line_as_number To numbers_of_lines - 1
 
-            line_colected = Polarity(line(count_column), Form4.SplitchartCSV(column_csvfile), Form4.Delimiter, Form4.formatP)
+            line_colected = Polarity(line(count_line), Form4.SplitchartCSV(column_csvfile), Form4.Delimiter, Form4.formatP)
             counter = counter + 1
             ' An empty field ends the import at this row.
             If line_colected = "" Then
-                numbers_of_lines = count_column
+                numbers_of_lines = count_line
                 Exit For
             End If
             Try
@@ -52,8 +52,8 @@ Module CSV_MODULE
             End If
 
         Next
-        ' Keeps the values of rows first_line_as_number to count_column - 1, stored from index 0.
-        ReDim Preserve column_Retrieved(0 To count_column - first_line_as_number - 1)
+        ' Keeps the values of rows first_line_as_number to count_line - 1, stored from index 0.
+        ReDim Preserve column_Retrieved(0 To count_line - first_line_as_number - 1)
 
         Return column_Retrieved
 
@@ -65,20 +65,20 @@ Module CSV_MODULE
         Dim line_colected As String
         Dim counter As Integer = 0
         Dim column_Retrieved() As Double
-        Dim count_column As Integer
+        Dim count_line As Integer
         If File.Exists(path_csvfile) = False Then
             MessageBox.Show("Error. File not found. Fail at command 'ImportCSV'!", "Import CSV File Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Function
         End If
         line = File.ReadAllLines(path_csvfile)
         ReDim column_Retrieved(0 To numbers_of_lines - 1)
-        For count_column = 0 To numbers_of_lines - 1
-            If Int(count_column / Form1.offSet) = count_column / Form1.offSet Then
+        For count_line = 0 To numbers_of_lines - 1
+            If Int(count_line / Form1.offSet) = count_line / Form1.offSet Then
 
-                line_colected = Polarity(line(count_column), Form4.SplitchartCSV(column_csvfile) + count_column * chormotape, Form4.Delimiter, Form4.formatP)
+                line_colected = Polarity(line(count_line), Form4.SplitchartCSV(column_csvfile) + count_line * chormotape, Form4.Delimiter, Form4.formatP)
                 counter = counter + 1
                 If line_colected = "" Then
-                    numbers_of_lines = count_column
+                    numbers_of_lines = count_line
                     Exit For
                 End If
                 Try

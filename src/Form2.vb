@@ -54,7 +54,7 @@ Public Class Form2
 
 
     Private Sub btn_fwinfo_Click(sender As System.Object, e As System.EventArgs) Handles btn_fwinfo.Click
-        Dim swInfo As Byte = CByte(My.Forms.Form1.getSWInfo)
+        Dim sent As Boolean = My.Forms.Form1.getSWInfo
     End Sub
 
 End Class

@@ -47,7 +47,7 @@ Public Class Form4
             .FileName = ""
             If .ShowDialog(Me) <> DialogResult.OK Or .FileName = "" Then Exit Sub
 
-            lines = finds_column_available_for_importcsv(.FileName)
+            lines = finds_line_available_for_importcsv(.FileName)
             If Not Form3.Visible Then Form3.Show()
             For Each abc In Form3.Chart1.Series
                 abc.Points.Clear()

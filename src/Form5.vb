@@ -158,12 +158,12 @@ Public Class Form5
     End Function
 
     'Salva as alterações no banco de dados.
-    Private Sub SaveXMLChanges(ByVal BowlerName As String, ByVal BowlerYear As String, ByVal ChangeProperty As String, ByVal ChangeValue As Object)
+    Private Sub SaveXMLChanges(ByVal carModel As String, ByVal carYear As String, ByVal ChangeProperty As String, ByVal ChangeValue As Object)
 
 
-        ' Updates every Car whose Type and Year equal BowlerName and BowlerYear.
+        ' Updates every Car whose Type and Year equal carModel and carYear.
         For Each NODE As XmlNode In xmlDoc.SelectNodes("/CarModel/Car")
-            If (NODE.SelectSingleNode("Type").InnerText = BowlerName) And (NODE.SelectSingleNode("Year").InnerText = BowlerYear) Then
+            If (NODE.SelectSingleNode("Type").InnerText = carModel) And (NODE.SelectSingleNode("Year").InnerText = carYear) Then
                 NODE.SelectSingleNode(ChangeProperty).InnerText = ChangeValue
             End If
         Next
@@ -658,11 +658,11 @@ Public Class Form5
             ' Year is removed, so one duplicate survives per selected row.
             xmlDoc.Load(Form1.RootUserFolder & "\db.xml")
 
-            Dim bowlerNameToRemove As String = selectedListViewItem.SubItems(1).Text
+            Dim modelToRemove As String = selectedListViewItem.SubItems(1).Text
             Dim nodeToRemove As XmlNode = Nothing
             For Each carNode As XmlNode In xmlDoc.SelectNodes("/CarModel/Car")
                 Dim typeNode As XmlNode = carNode.SelectSingleNode("Type")
-                If typeNode IsNot Nothing AndAlso typeNode.InnerText = bowlerNameToRemove AndAlso carNode.SelectSingleNode("Year").InnerText = selectedListViewItem.SubItems(3).Text Then
+                If typeNode IsNot Nothing AndAlso typeNode.InnerText = modelToRemove AndAlso carNode.SelectSingleNode("Year").InnerText = selectedListViewItem.SubItems(3).Text Then
                     nodeToRemove = carNode
                     Exit For
                 End If

@@ -4,7 +4,7 @@ Public Class dlg_info
     Dim view_mode As Byte
     Dim tmpShow As String
 
-    Private Sub Dialog1_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub dlg_info_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Me.Text = "Add, View Information."
 
         btn_image.Height = 27

@@ -3,7 +3,7 @@ Imports System.IO
 
 Public NotInheritable Class frmAbout
 
-    Private Sub SplashScreen1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Set the title of the form.
         If My.Application.Info.Title <> "" Then
             ApplicationTitle.Text = My.Application.Info.Title & vbCrLf _

@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' The jobs that talk to the device, against the stand-in that stubs/link.sh starts.
+''' The windows that talk to the device, against the stand-in that stubs/link.sh starts.
 ''' </summary>
 Public Class DeviceTests
 
