@@ -12,9 +12,9 @@ Public Class Form2
     Public WriteOnly Property write_to_txt() As Byte()
         Set(ByVal value() As Byte)
             Dim Count As Integer = 0
-            ' Once the text would reach 32767 characters, the whole log is cleared rather than
+            ' Once the text would reach the box's MaxLength, the whole log is cleared rather than
             ' trimmed.
-            If (txt_comm.TextLength + value.Length >= 32767) Then
+            If (txt_comm.TextLength + value.Length >= txt_comm.MaxLength) Then
                 txt_comm.ResetText()
             End If
             txt_comm.AppendText(":")

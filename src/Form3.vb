@@ -189,7 +189,7 @@ Public Class Form3
                 s = span.Seconds
                 ms = span.Milliseconds
 
-                Me.Refresh_watch(Math.Floor(h), m, s, ms)
+                Me.Refresh_watch(h, m, s, ms)
 
 
                 Dim corrige As Short

@@ -130,21 +130,20 @@ Public Class Form5
 
             ' Every child element must exist: SelectSingleNode returns Nothing for a missing one,
             ' and reading InnerText then throws.
-            LvIt.SubItems.Add(NODE.SelectSingleNode("Type").InnerText.ToString) 'carro model
-            LvIt.SubItems.Add(NODE.SelectSingleNode("KmFactor").InnerText.ToString) 'infKmFactor do carro de ruas
-            LvIt.SubItems.Add(NODE.SelectSingleNode("Year").InnerText.ToString) 'ano de fabrica
-            LvIt.SubItems.Add(NODE.SelectSingleNode("Manufact").InnerText.ToString) 'Nome do fabricante
-            LvIt.SubItems.Add(NODE.SelectSingleNode("Dumy").InnerText.ToString) 'campo provisorio
-            LvIt.SubItems.Add(NODE.SelectSingleNode("Weight").InnerText.ToString) 'peso do carro
-            LvIt.SubItems.Add(NODE.SelectSingleNode("HP").InnerText.ToString) 'potencia do motor
-            Dim val As String = NODE.SelectSingleNode("INFO").InnerText.ToString
+            LvIt.SubItems.Add(NODE.SelectSingleNode("Type").InnerText) 'carro model
+            LvIt.SubItems.Add(NODE.SelectSingleNode("KmFactor").InnerText) 'infKmFactor do carro de ruas
+            LvIt.SubItems.Add(NODE.SelectSingleNode("Year").InnerText) 'ano de fabrica
+            LvIt.SubItems.Add(NODE.SelectSingleNode("Manufact").InnerText) 'Nome do fabricante
+            LvIt.SubItems.Add(NODE.SelectSingleNode("Dumy").InnerText) 'campo provisorio
+            LvIt.SubItems.Add(NODE.SelectSingleNode("Weight").InnerText) 'peso do carro
+            LvIt.SubItems.Add(NODE.SelectSingleNode("HP").InnerText) 'potencia do motor
 
             ' Once set, INFO holds a file path. Any value other than "no" or "0" is shown as
             ' "Yes", so the path never appears in the grid.
-            If (NODE.SelectSingleNode("INFO").InnerText.ToString <> "no") And (NODE.SelectSingleNode("INFO").InnerText.ToString <> "0") Then
+            If (NODE.SelectSingleNode("INFO").InnerText <> "no") And (NODE.SelectSingleNode("INFO").InnerText <> "0") Then
                 LvIt.SubItems.Add("Yes") 'Carrega a informação do carro de corrida
             Else
-                LvIt.SubItems.Add(NODE.SelectSingleNode("INFO").InnerText.ToString)
+                LvIt.SubItems.Add(NODE.SelectSingleNode("INFO").InnerText)
             End If
 
             ListView1.Items.Add(LvIt)
@@ -206,7 +205,7 @@ Public Class Form5
 
         For Each NODE As XmlNode In xmlDoc.SelectNodes("/CarModel/Car")
             If (NODE.SelectSingleNode("Type").InnerText = data.model) And (NODE.SelectSingleNode("Year").InnerText = data.year) Then
-                Return NODE.SelectSingleNode("INFO").InnerText.ToString
+                Return NODE.SelectSingleNode("INFO").InnerText
             End If
         Next
     End Function
@@ -232,10 +231,10 @@ Public Class Form5
 
                 ' The note file and the picture folder are deleted only when the check box is
                 ' ticked and the note file exists. Image is reset only in that case.
-                If (msg_box.chk_box_state = CheckState.Checked) And My.Computer.FileSystem.FileExists(NODE.SelectSingleNode("INFO").InnerText.ToString) Then
-                    My.Computer.FileSystem.DeleteFile(NODE.SelectSingleNode("INFO").InnerText.ToString)
+                If (msg_box.chk_box_state = CheckState.Checked) And My.Computer.FileSystem.FileExists(NODE.SelectSingleNode("INFO").InnerText) Then
+                    My.Computer.FileSystem.DeleteFile(NODE.SelectSingleNode("INFO").InnerText)
                     If NODE.SelectSingleNode("Image").InnerText <> "no" Then
-                        My.Computer.FileSystem.DeleteDirectory(NODE.SelectSingleNode("Image").InnerText.ToString, FileIO.DeleteDirectoryOption.DeleteAllContents)
+                        My.Computer.FileSystem.DeleteDirectory(NODE.SelectSingleNode("Image").InnerText, FileIO.DeleteDirectoryOption.DeleteAllContents)
                     End If
                     NODE.SelectSingleNode("Image").InnerText = "no"
                 End If
@@ -301,7 +300,7 @@ Public Class Form5
         For Each NODE As XmlNode In xmlDoc.SelectNodes("/CarModel/Car")
             If (NODE.SelectSingleNode("Type").InnerText = data.model) And (NODE.SelectSingleNode("Year").InnerText = data.year) Then
 
-                Return NODE.SelectSingleNode("Image").InnerText.ToString
+                Return NODE.SelectSingleNode("Image").InnerText
             End If
 
         Next
@@ -330,8 +329,8 @@ Public Class Form5
         For Each NODE As XmlNode In xmlDoc.SelectNodes("/CarModel/Car")
             If (NODE.SelectSingleNode("Type").InnerText = data.model) And (NODE.SelectSingleNode("Year").InnerText = data.year) Then
                 ' Image holds the folder of the car's pictures.
-                If (msg_box.chk_box_state = CheckState.Checked) And My.Computer.FileSystem.DirectoryExists(NODE.SelectSingleNode("Image").InnerText.ToString) Then
-                    My.Computer.FileSystem.DeleteDirectory(NODE.SelectSingleNode("Image").InnerText.ToString, FileIO.DeleteDirectoryOption.DeleteAllContents)
+                If (msg_box.chk_box_state = CheckState.Checked) And My.Computer.FileSystem.DirectoryExists(NODE.SelectSingleNode("Image").InnerText) Then
+                    My.Computer.FileSystem.DeleteDirectory(NODE.SelectSingleNode("Image").InnerText, FileIO.DeleteDirectoryOption.DeleteAllContents)
 
                 End If
 

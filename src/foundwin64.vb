@@ -41,7 +41,6 @@ Public Class foundwin64
 
         ' Opening a blank page gives the control a Document to write the HTML into.
         WebBrowser1.Navigate("about:blank")
-        sTmp = ""
 
         sTmp = "<HTML><H4><b><u>WARNING:</u></b></H4><p><i>The Program seems to have found an Windows <font color = yellow><b>64-bit</b></font> running on this machine. This program was initially developed for 32-bit. No warranty is granted to that application can run correctly on 64-bit machine. You can continue or uninstall it if you don't want lose time to test it. Otherwise you can continue and try by your own risk. You can uninstall this program at any time after you try it choosing the uninstall option startup.<br><br>Thanks by your try.</i></p><br><br><H4><b><u>AVISO:</u></b></H4><p><i>O programa parece ter encontrado um Sistema Operacional Windows <font color = yellow><b>64-bit</b></font> rodando nesta maquina. Este programa inicialmente foi desenvolvido unicamente para OS´s de 32-bit. Nada garante que o mesmo ira rodar normalmente em maquinas de 64-bit. Voce pode continuar com o programa ou desinstala-lo agora caso não queira perder tempo testando. Caso voce queira continiar com o programa pode faze-lo por sua conta e risco. Caso continue você podera desinstala-lo a qualquer momento, basta escolher a opção uninstall do menu iniciar.<br><br>Obrigado por tentar..!</i><br><br><font color=black>Probable OS in use is: win" + Form1.Get_OSArch().ToString + "</font></p></HTML>"
 

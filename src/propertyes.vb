@@ -14,12 +14,11 @@ Class propertyes
     Public Shared ReadOnly Property progVersion As String
         Get
             Dim Version As System.Version = My.Application.Info.Version
-            fullVersion = String.Format("{0}.{1}.{2}.{3}", Version.Major, Version.Minor, Version.Build, Version.Revision)
-            Return fullVersion
+            Return String.Format("{0}.{1}.{2}.{3}", Version.Major, Version.Minor, Version.Build, Version.Revision)
         End Get
     End Property
 
-    Private Shared edit_value, fullVersion As String
+    Private Shared edit_value As String
     ''' <summary>
     ''' One value is shared by the whole application, and it reads Nothing until first set.
     ''' </summary>

@@ -61,30 +61,24 @@ Public Class swcontrol
     ''' flag to False. Each pass adds one unit, about 40 per second.
     ''' </summary>
     Private Sub loop_button_up()
-        Dim aux As Decimal = Nothing
         While button_key_pressed
-            aux = 0
             speed += 1
             If speed > max_setPoint Then
                 speed = max_setPoint
             End If
-            aux = (speed / (Form1.hz_km_actual * 10))
-            TextBox1.Text = String.Format("{0:00.0}", aux)
+            TextBox1.Text = String.Format("{0:00.0}", speed / (Form1.hz_km_actual * 10))
             delay_ms(25)
             Form1.change_SP = speed
         End While
     End Sub
 
     Private Sub loop_button_dwn()
-        Dim aux As Decimal = Nothing
         While button_key_pressed
-            aux = 0
             speed -= 1
             If speed < min_setPoint Then
                 speed = min_setPoint
             End If
-            aux = (speed / (Form1.hz_km_actual * 10))
-            TextBox1.Text = String.Format("{0:00.0}", aux)
+            TextBox1.Text = String.Format("{0:00.0}", speed / (Form1.hz_km_actual * 10))
             delay_ms(25)
             Form1.change_SP = speed
         End While
